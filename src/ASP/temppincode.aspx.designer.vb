@@ -3,6 +3,7 @@ Namespace ASP
     <System.Runtime.CompilerServices.CompilerGlobalScopeAttribute()>
     Public Class passwords_auth_temppincode_aspx
         Inherits Global.passwords_auth_temppincode
+        Implements System.Web.SessionState.IRequiresSessionState
 
         Private Shared __initialized As Boolean
 
