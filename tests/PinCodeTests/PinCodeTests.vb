@@ -36,6 +36,7 @@ Public Class PinCodeTests
         Dim Browser As Browser = New Browser().SignIn(1, 1)
         Assert.Contains("<span id=""TitleLabel"">Servers &amp; Routers</span>", Browser.Html)
         Assert.Contains("images/lookupimages/server.png", Browser.Html)
+        Assert.Contains("<style type=""text/css"">body { font-family: Verdana", Browser.Html)
         Assert.Contains("currently being emailed to '<strong>alice@localhost</strong>'", Browser.Status)
         Assert.Contains("{""enabled"":true,""interval"":5000,""uniqueID"":""Timer2""}", Browser.Html)
     End Sub
@@ -61,7 +62,9 @@ Public Class PinCodeTests
     Public Sub CountDown_ClearsThePinAndSendsTheBrowserHome()
         Dim Browser As Browser = New Browser().SignIn(1, 1)
         Dim Pin As String = EmailPin(Browser)
+        Assert.Contains("{""enabled"":true,""interval"":2000,""uniqueID"":""Timer3""}", Browser.Html)
         Browser.PostBack("Timer3")
+        Assert.Contains("{""enabled"":true,""interval"":60000,""uniqueID"":""Timer1""}", Browser.Html)
         For Each Left As String In {"4</span> minutes", "3</span> minutes", "2</span> minutes", "1</span> minute before"}
             Browser.PostBack("Timer1")
             Assert.Contains(Left, Browser.Status)
