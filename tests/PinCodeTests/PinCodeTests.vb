@@ -22,12 +22,12 @@ Public Class PinCodeTests
 
     ''' <summary>Changes a system setting for one test, whose users sign in after it.</summary>
     Private Sub WithSetting(ByVal Name As String, ByVal Value As String, ByVal Test As Action)
-        Dim Saved As String = Site.Sql("SELECT Value FROM SystemSettings WHERE Name = '" & Name & "'")
-        Site.Sql("UPDATE SystemSettings SET Value = '" & Value & "' WHERE Name = '" & Name & "'")
+        Dim Saved As String = Site.Sql("SELECT Value FROM SystemSettings WHERE Name = @P0", Name)
+        Site.Sql("UPDATE SystemSettings SET Value = @P1 WHERE Name = @P0", Name, Value)
         Try
             Test()
         Finally
-            Site.Sql("UPDATE SystemSettings SET Value = '" & Saved & "' WHERE Name = '" & Name & "'")
+            Site.Sql("UPDATE SystemSettings SET Value = @P1 WHERE Name = @P0", Name, Saved)
         End Try
     End Sub
 

@@ -1,4 +1,5 @@
 Imports System.IO
+Imports Microsoft.Data.Sqlite
 Imports System.Net
 Imports System.Net.Http
 Imports System.Text.RegularExpressions
@@ -34,12 +35,22 @@ Public Class Site
         Throw New TimeoutException("The site did not answer")
     End Sub
 
-    ''' <summary>Runs SQL on the site's database with the sqlite3 shell and gives what it prints.</summary>
-    Public Function Sql(ByVal Statement As String) As String
-        Dim Shell As Process = Process.Start(New ProcessStartInfo("sqlite3", {Path.Combine(StateDir, "site", "App_Data", "passwords.db"), Statement}) With {.RedirectStandardOutput = True})
-        Dim Output As String = Shell.StandardOutput.ReadToEnd()
-        Shell.WaitForExit()
-        Return Output.Trim()
+    ''' <summary>Runs SQL with the values @P0, @P1, ... on the site's database, and gives its rows, their values joined by "|".</summary>
+    Public Function Sql(ByVal Statement As String, ByVal ParamArray Values() As Object) As String
+        Using Connection As New SqliteConnection("Data Source=" & Path.Combine(StateDir, "site", "App_Data", "passwords.db")), Command As SqliteCommand = Connection.CreateCommand()
+            Connection.Open()
+            Command.CommandText = Statement
+            For i As Integer = 0 To Values.Length - 1
+                Command.Parameters.AddWithValue("@P" & i, Values(i))
+            Next
+            Dim Rows As New List(Of String)
+            Using Reader As SqliteDataReader = Command.ExecuteReader()
+                While Reader.Read()
+                    Rows.Add(String.Join("|", Enumerable.Range(0, Reader.FieldCount).Select(Function(Field) Reader(Field))))
+                End While
+            End Using
+            Return String.Join(vbLf, Rows)
+        End Using
     End Function
 
     Public Function Mails() As String()
