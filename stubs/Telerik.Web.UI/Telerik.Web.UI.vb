@@ -1,6 +1,7 @@
 ' Stand-in for the commercial Telerik.Web.UI control library, which no registry serves.
 ' It holds only what the page calls: a code block container, a script manager on ASP.NET AJAX's own,
-' and an AJAX manager that keeps its settings and shows alerts in the browser.
+' and an AJAX manager that makes its settings' controls post back asynchronously, updating only their updated
+' controls, and shows alerts in the browser.
 Imports System.Collections.ObjectModel
 Imports System.Web
 Imports System.Web.UI
@@ -29,6 +30,29 @@ Namespace Telerik.Web.UI
                 Return _ajaxSettings
             End Get
         End Property
+
+        Protected Overrides Sub OnInit(ByVal e As EventArgs)
+            MyBase.OnInit(e)
+            AddHandler Page.InitComplete, AddressOf AjaxifyControls
+        End Sub
+
+        ''' <summary>
+        ''' Registers each setting's control for asynchronous postbacks, and moves each updated control into an update panel
+        ''' of its own, in its place, once all controls are initialized and before their view state loads.
+        ''' </summary>
+        Private Sub AjaxifyControls(ByVal sender As Object, ByVal e As EventArgs)
+            For Each Setting As AjaxSetting In AjaxSettings
+                ScriptManager.GetCurrent(Page).RegisterAsyncPostBackControl(Page.FindControl(Setting.AjaxControlID))
+                For Each Updated As AjaxUpdatedControl In Setting.UpdatedControls
+                    Dim Control As Control = Page.FindControl(Updated.ControlID)
+                    If Not TypeOf Control.Parent.Parent Is UpdatePanel Then
+                        Dim Panel As New UpdatePanel With {.ID = Updated.ControlID & "Panel", .RenderMode = UpdatePanelRenderMode.Inline}
+                        Control.Parent.Controls.AddAt(Control.Parent.Controls.IndexOf(Control), Panel)
+                        Panel.ContentTemplateContainer.Controls.Add(Control)
+                    End If
+                Next
+            Next
+        End Sub
 
         ''' <summary>Shows the message in the browser, in a startup script.</summary>
         Public Sub Alert(ByVal message As String)

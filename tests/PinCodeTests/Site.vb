@@ -97,7 +97,7 @@ Public Class Browser
 
     Public ReadOnly Property Status As String
         Get
-            Return Regex.Match(Html, "<span id=""StatusLabel""[^>]*>(.*?)</span>\s*</td>", RegexOptions.Singleline).Groups(1).Value
+            Return Regex.Match(Html, "<span id=""StatusLabel""[^>]*>(.*?)</span>(</span>)?\s*</td>", RegexOptions.Singleline).Groups(1).Value
         End Get
     End Property
 End Class
