@@ -32,6 +32,7 @@ Public Class Site
                 Threading.Thread.Sleep(1000)
             Next
         End Using
+        Start.Kill(True)
         Throw New TimeoutException("The site did not answer")
     End Sub
 
