@@ -95,6 +95,8 @@ Partial Public Class passwords_auth_temppincode
             PinCode = ""
             PinCode = RandomPassword.Generate(True, False, Session("TempPinCodeLength"), Session("TempPinCodeLength"), False, False, True, False, False, False, "", False, "", 0, 0, "P", "D", 0, "", False, "")
             Session("TemporaryPinCode") = PinCode
+            Session("TemporaryPinCodeExpiresAt") = DateTime.Now.AddMinutes(CInt(Session("TempPinCodeExpires"))) ' the server expires the pin code too, as the timers only run in the browser
+            Session("TemporaryPinCodeFailures") = 0
 
             FromAddress = HttpContext.Current.Session("MB_SMTPAddress").ToString()
             ToAddress = HttpContext.Current.Session("TempPinCodeEmailAddress").ToString()
@@ -169,6 +171,7 @@ Partial Public Class passwords_auth_temppincode
             StatusLabel.ForeColor = Color.Red
             Timer1.Enabled = true
         Else
+            If DateTime.Now >= Session("TemporaryPinCodeExpiresAt") Then Session("TemporaryPinCode") = "" ' the pin code has expired
             If Session("TemporaryPinCode").ToString() = PinCode.Text Then ' is the pin code the same as the one that was emailed?
                 Session("PasswordListAuthenticated_" & Session("PasswordListID")) = true ' this is to note they have authenticated
                 Session("LoginFailureCount") = 0 ' need to reset this incase the account was locked
@@ -179,6 +182,11 @@ Partial Public Class passwords_auth_temppincode
                 Timer1.Enabled = true
                 Session("PasswordListAuthenticated_" & Session("PasswordListID")) = false ' this is to note they have NOT authenticated
                 AddAuditing("Password List Authentication", HttpContext.Current.Session("FirstName") & " " & HttpContext.Current.Session("Surname") & " (" & HttpContext.Current.Session("UserID") & ") failed to authenticate (Temporary Pin Code) to the Password List called '" & TitleLabel.Text & "'.", Session("PasswordListID"), 0)
+                Session("TemporaryPinCodeFailures") = CInt(Session("TemporaryPinCodeFailures")) + 1
+                If Session("TemporaryPinCodeFailures") >= 3 Then
+                    Session("TemporaryPinCode") = "" ' too many incorrect attempts, so this pin code can no longer be used
+                    StatusLabel.Text = "Status: Incorrect Pin Code. After too many incorrect attempts, please reload this screen to have a new Pin Code emailed."
+                End If
             End If
         End If
 

@@ -74,6 +74,14 @@ Public Class PinCodeTests
         Assert.Contains("redirectHomePage();", Browser.Html)
         Browser.PostBack("LogonButton", Pin)
         Assert.Equal("Status: Incorrect Pin Code", Browser.Status)
+        WithSetting("TempPinCodeExpires", "1",
+            Sub()
+                Dim NoTimers As Browser = New Browser().SignIn(1, 1)
+                Dim Mailed As String = EmailPin(NoTimers)
+                Threading.Thread.Sleep(TimeSpan.FromMinutes(1))
+                NoTimers.PostBack("LogonButton", Mailed)
+                Assert.Equal("Status: Incorrect Pin Code", NoTimers.Status)
+            End Sub)
     End Sub
 
     <Fact>
@@ -110,7 +118,7 @@ Public Class PinCodeTests
     <Fact>
     Public Sub BlankOrWrongPin_IsRefused()
         Dim Browser As Browser = New Browser().SignIn(1, 2)
-        EmailPin(Browser)
+        Dim Pin As String = EmailPin(Browser)
         Browser.PostBack("LogonButton", "")
         Assert.Equal("Status: Pin Code cannot be blank.", Browser.Status)
         Browser.PostBack("LogonButton", "wrong")
@@ -118,6 +126,11 @@ Public Class PinCodeTests
         Assert.Equal(HttpStatusCode.OK, Browser.Response.StatusCode)
         Assert.Contains("Alice Smith (1) failed to authenticate (Temporary Pin Code) to the Password List called 'Web Sites'.",
                         Site.Sql("SELECT Description FROM Auditing WHERE PasswordListID = 2"))
+        Browser.PostBack("LogonButton", "wrong")
+        Browser.PostBack("LogonButton", "wrong")
+        Browser.PostBack("LogonButton", Pin)
+        Assert.Equal(HttpStatusCode.OK, Browser.Response.StatusCode)
+        Assert.StartsWith("Status: Incorrect Pin Code", Browser.Status)
     End Sub
 
     <Fact>
