@@ -101,7 +101,7 @@ Partial Public Class passwords_auth_temppincode
             FromAddress = HttpContext.Current.Session("MB_SMTPAddress").ToString()
             ToAddress = HttpContext.Current.Session("TempPinCodeEmailAddress").ToString()
 
-            Dim SmtpMail As New SmtpClient()
+            Using SmtpMail As New SmtpClient()
             SmtpMail.Timeout = 300000
             SmtpMail.Host = HttpContext.Current.Session("MailServer").ToString()
             SmtpMail.Port = HttpContext.Current.Session("MailServerPort").ToString()
@@ -121,7 +121,7 @@ Partial Public Class passwords_auth_temppincode
 
             SmtpMail.DeliveryMethod = SmtpDeliveryMethod.Network
 
-            Dim Message As New MailMessage()
+            Using Message As New MailMessage()
             Message.To.Clear()
             Message.IsBodyHtml = True
             Message.Subject = "Passwordstate Temporary Pin Code - " & Session("TemporaryPinCode")
@@ -145,8 +145,8 @@ Partial Public Class passwords_auth_temppincode
             'Now send the email
             SmtpMail.Send(Message)
 
-            Message.Dispose()
-            SmtpMail.Dispose()
+            End Using
+            End Using
 
             If Session("PinExpiresIn") = "1" Then
                 StatusLabel.Text = "You have <span style=""font-weight: 700; color: #CC0033;"">" & Session("PinExpiresIn") & "</span> minute before the temporary Pin Code expires, at which time you will be redirected to your default home page."
