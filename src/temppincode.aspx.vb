@@ -58,7 +58,7 @@ Partial Public Class passwords_auth_temppincode
     End Sub
 
     Sub QueryPasswordListOptions()
-        Dim PasswordListTable as datatable = new datatable
+        Dim PasswordListTable as datatable
         Dim r As DataRow
         Dim PasswordList(0) As String
 
@@ -92,7 +92,6 @@ Partial Public Class passwords_auth_temppincode
         Timer2.Enabled = false ' Need to disable this timer, so the email isnt send if the user refreshes the page
 
         Try
-            PinCode = ""
             PinCode = RandomPassword.Generate(True, False, Session("TempPinCodeLength"), Session("TempPinCodeLength"), False, False, True, False, False, False, "", False, "", 0, 0, "P", "D", 0, "", False, "")
             Session("TemporaryPinCode") = PinCode
             Session("TemporaryPinCodeExpiresAt") = DateTime.Now.AddMinutes(CInt(Session("TempPinCodeExpires"))) ' the server expires the pin code too, as the timers only run in the browser
@@ -158,7 +157,7 @@ Partial Public Class passwords_auth_temppincode
 
 
         Catch ex As Exception
-            Common.AddDebugInfoDataNoRedirect("General Error", "Error Code = " & ex.Message.ToString() & ", StackTrace = " & ex.StackTrace.ToString(), "Error")
+            Common.AddDebugInfoDataNoRedirect("General Error", "Error Code = " & ex.Message & ", StackTrace = " & ex.StackTrace, "Error")
             RadAjaxManager1.Alert("There is an issue sending emails from Passwordstate. Please ask your Passwordstate Security Administrator(s) if the email settings on the screen Administration -> Passwordstate Administration -> System Settings are correct.")
         End Try
 
@@ -204,7 +203,7 @@ Partial Public Class passwords_auth_temppincode
         If Session("PinExpiresIn") = "0" Then
             Session("TemporaryPinCode") = ""
             Dim script As String = "redirectHomePage();"
-            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "RunJavascript", script.ToString(), True)
+            ScriptManager.RegisterStartupScript(Me, Me.GetType(), "RunJavascript", script, True)
         ElseIf Session("PinExpiresIn") = "1" Then
             StatusLabel.Text = "You have <span style=""font-weight: 700; color: #CC0033;"">" & Session("PinExpiresIn") & "</span> minute before the temporary Pin Code expires, at which time you will be redirected to your default home page."
         Else
